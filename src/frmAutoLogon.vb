@@ -1,4 +1,6 @@
 Public Class frmAutoLogon
+    Private Delegate Sub SimpleDelegate()
+
     Private Sub txtUsername_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtUsername.Enter
         Me.BeginInvoke(New SimpleDelegate(AddressOf txtUsername.SelectAll))
     End Sub
