@@ -41,7 +41,7 @@ Public Class frmAutoLogon
 
         If Not registryKey Is Nothing Then
             registryKey.SetValue("AutoAdminLogon", IIf(optYes.Checked, 1, 0), Microsoft.Win32.RegistryValueKind.DWord)
-            registryKey.SetValue("DefaultUsername", txtUsername.Text.Trim(), Microsoft.Win32.RegistryValueKind.String)
+            registryKey.SetValue("DefaultUserName", txtUsername.Text.Trim(), Microsoft.Win32.RegistryValueKind.String)
             registryKey.SetValue("DefaultPassword", txtPassword.Text.Trim, Microsoft.Win32.RegistryValueKind.String)
             registryKey.SetValue("DefaultDomainName", txtDomain.Text.Trim, Microsoft.Win32.RegistryValueKind.String)
 

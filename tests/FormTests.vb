@@ -17,6 +17,10 @@ Public Class FormTests
         End Using
     End Sub
 
+    Private Shared Function Winlogon() As RegistryKey
+        Return Registry.LocalMachine.OpenSubKey(WinlogonPath)
+    End Function
+
     Private Shared Function Open() As AutoLogon2.frmAutoLogon
         Dim form As New AutoLogon2.frmAutoLogon()
         form.Show()
@@ -50,6 +54,83 @@ Public Class FormTests
         SetWinlogon()
         Using form = Open()
             Assert.True(Find(Of RadioButton)(form, "optYes").Checked)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingAnOptionEnablesOrDisablesTheBoxes()
+        SetWinlogon("AutoAdminLogon", "1")
+        Using form = Open()
+            Find(Of RadioButton)(form, "optNo").Checked = True
+            Assert.False(Find(Of RadioButton)(form, "optYes").Checked)
+            Assert.All(Boxes(form), Sub(box) Assert.False(box.Enabled))
+            Assert.All(Boxes(form), Sub(box) Assert.Equal(SystemColors.ButtonFace, box.BackColor))
+
+            Find(Of RadioButton)(form, "optYes").Checked = True
+            Assert.False(Find(Of RadioButton)(form, "optNo").Checked)
+            Assert.All(Boxes(form), Sub(box) Assert.True(box.Enabled))
+            Assert.All(Boxes(form), Sub(box) Assert.Equal(SystemColors.Window, box.BackColor))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OkSavesTheSettingsAndCloses()
+        SetWinlogon("AutoAdminLogon", "0", "DefaultUserName", "bob")
+        Dim form = Open()
+        Find(Of RadioButton)(form, "optYes").Checked = True
+        Boxes(form)(0).Text = " alice "
+        Boxes(form)(1).Text = " secret "
+        Boxes(form)(2).Text = " CORP "
+        Find(Of Button)(form, "cmdOK").PerformClick()
+        Assert.True(form.IsDisposed)
+        Using key = Winlogon()
+            Assert.Equal(RegistryValueKind.DWord, key.GetValueKind("AutoAdminLogon"))
+            Assert.Equal({1, "alice", "secret", "CORP"}, {key.GetValue("AutoAdminLogon"), key.GetValue("DefaultUserName"), key.GetValue("DefaultPassword"), key.GetValue("DefaultDomainName")})
+        End Using
+
+        form = Open()
+        Assert.Equal("alice", Boxes(form)(0).Text)
+        Find(Of RadioButton)(form, "optNo").Checked = True
+        Find(Of Button)(form, "cmdOK").PerformClick()
+        Using key = Winlogon()
+            Assert.Equal(0, key.GetValue("AutoAdminLogon"))
+        End Using
+
+        SetWinlogon()
+        form = Open()
+        Find(Of Button)(form, "cmdOK").PerformClick()
+        Assert.True(form.IsDisposed)
+        Assert.Null(Winlogon())
+    End Sub
+
+    <Fact>
+    Public Sub DomainTypedInTheUserNameMovesToTheDomainBox()
+        SetWinlogon("AutoAdminLogon", "1")
+        Using form = Open()
+            Dim user = Boxes(form)(0), domain = Boxes(form)(2)
+            user.Text = "corp\alice"
+            user.Focus()
+            domain.Focus()
+            Assert.Equal({"alice", "CORP"}, {user.Text, domain.Text})
+
+            user.Text = "corp\alice"
+            domain.Text = "OTHER"
+            user.Focus()
+            domain.Focus()
+            Assert.Equal({"corp\alice", "OTHER"}, {user.Text, domain.Text})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EnteringABoxSelectsAllOfItsText()
+        SetWinlogon("AutoAdminLogon", "1", "DefaultUserName", "alice", "DefaultPassword", "secret", "DefaultDomainName", "CORP")
+        Using form = Open()
+            For Each box In Boxes(form)
+                box.Select(0, 0)
+                box.Focus()
+                Application.DoEvents()
+                Assert.Equal(box.Text.Length, box.SelectionLength)
+            Next
         End Using
     End Sub
 End Class
