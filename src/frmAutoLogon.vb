@@ -40,9 +40,13 @@ Public Class frmAutoLogon
         registryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", True)
 
         If Not registryKey Is Nothing Then
-            registryKey.SetValue("AutoAdminLogon", IIf(optYes.Checked, 1, 0), Microsoft.Win32.RegistryValueKind.DWord)
+            registryKey.SetValue("AutoAdminLogon", IIf(optYes.Checked, "1", "0"), Microsoft.Win32.RegistryValueKind.String)
             registryKey.SetValue("DefaultUserName", txtUsername.Text.Trim(), Microsoft.Win32.RegistryValueKind.String)
-            registryKey.SetValue("DefaultPassword", txtPassword.Text.Trim, Microsoft.Win32.RegistryValueKind.String)
+            If optYes.Checked Then
+                registryKey.SetValue("DefaultPassword", txtPassword.Text, Microsoft.Win32.RegistryValueKind.String)
+            Else
+                registryKey.DeleteValue("DefaultPassword", False)
+            End If
             registryKey.SetValue("DefaultDomainName", txtDomain.Text.Trim, Microsoft.Win32.RegistryValueKind.String)
 
             registryKey.Close()

@@ -79,13 +79,13 @@ Public Class FormTests
         Dim form = Open()
         Find(Of RadioButton)(form, "optYes").Checked = True
         Boxes(form)(0).Text = " alice "
-        Boxes(form)(1).Text = " secret "
+        Boxes(form)(1).Text = "secret"
         Boxes(form)(2).Text = " CORP "
         Find(Of Button)(form, "cmdOK").PerformClick()
         Assert.True(form.IsDisposed)
         Using key = Winlogon()
-            Assert.Equal(RegistryValueKind.DWord, key.GetValueKind("AutoAdminLogon"))
-            Assert.Equal({1, "alice", "secret", "CORP"}, {key.GetValue("AutoAdminLogon"), key.GetValue("DefaultUserName"), key.GetValue("DefaultPassword"), key.GetValue("DefaultDomainName")})
+            Assert.Equal(RegistryValueKind.String, key.GetValueKind("AutoAdminLogon"))
+            Assert.Equal({"1", "alice", "secret", "CORP"}, {key.GetValue("AutoAdminLogon"), key.GetValue("DefaultUserName"), key.GetValue("DefaultPassword"), key.GetValue("DefaultDomainName")})
         End Using
 
         form = Open()
@@ -93,7 +93,8 @@ Public Class FormTests
         Find(Of RadioButton)(form, "optNo").Checked = True
         Find(Of Button)(form, "cmdOK").PerformClick()
         Using key = Winlogon()
-            Assert.Equal(0, key.GetValue("AutoAdminLogon"))
+            Assert.Equal("0", key.GetValue("AutoAdminLogon"))
+            Assert.Null(key.GetValue("DefaultPassword"))
         End Using
 
         SetWinlogon()
